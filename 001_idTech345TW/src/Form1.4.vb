@@ -6,7 +6,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Dim NWNFormat As String
-    Dim tempStr() As String
+    Dim tempStr(0) As String
     Dim combotemp As String
 
     Public Zcvar() As Cvar
@@ -15,7 +15,7 @@ Partial Public Class Form1
     Dim temp4 As String
     Dim inputboxtemp As String
     Dim oWrite As IO.StreamWriter
-    Dim temporary() As String
+    Dim temporary(44) As String
     Dim msgAnswer As String
 
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

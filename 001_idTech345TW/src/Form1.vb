@@ -5,7 +5,7 @@ Partial Public Class Form1
     Dim UNIVERSALTEMP As String
     Public cvarcount, cur_page, cur_X, cur_Y, usedspace As Integer
     Dim temp3 As String
-    Public Str() As String
+    Public Str(38) As String
     Dim CurrentLanguageFile As String
     Dim oRead As System.IO.StreamReader
     Dim macskakorom As Boolean
@@ -22,6 +22,8 @@ Partial Public Class Form1
     Public DefaultFilename As String
     Public extendAutoexec As Boolean
     Dim ExecCommandPart1, ExecCommandPart2 As String
+    Dim sliderTemp As String
+    Public InGameLoginName As String
 
     Dim UE3like As Boolean
     Dim UE3like_CfgPath As String

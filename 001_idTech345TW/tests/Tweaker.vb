@@ -1,0 +1,87 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: start the tweaker through its default instance, call its private methods, and
+''' answer the modal dialogs it opens.
+''' </summary>
+Module Tweaker
+
+    ReadOnly Property Dir As String
+        Get
+            Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Starts the tweaker as the program does: a fresh default instance Form1, shown, so that
+    ''' Form1_Load reads the settings and game file beside the program. settings.set left by an
+    ''' earlier test is removed first.
+    ''' </summary>
+    Function Start() As Global.idTech345TW.Form1
+        File.Delete(Path.Combine(Dir, "settings.set"))
+        With Global.idTech345TW.My.MyProject.Forms
+            .Form1 = Nothing
+            .Form2 = Nothing
+            .Form3 = Nothing
+            .Form4 = Nothing
+            .Form5 = Nothing
+            .Form1.Show()
+            Return .Form1
+        End With
+    End Function
+
+    Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(target)
+    End Function
+
+    Private ReadOnly valaszok As New Queue(Of String)
+    Private ReadOnly lattak As New List(Of Form)
+    Private WithEvents Ora As Timer
+    ''' <summary>Captions and texts shown by the dialogs answered so far.</summary>
+    Public ReadOnly Shown As New List(Of String)
+
+    ''' <summary>
+    ''' Queues answers to the modal dialogs that come next, in order: the caption of the button
+    ''' to press, or "=text" to type text into the dialog's box and press OK. A timer ticks in
+    ''' the dialog's own message loop.
+    ''' </summary>
+    Sub Answer(ByVal ParamArray answers() As String)
+        For Each a As String In answers
+            valaszok.Enqueue(a)
+        Next
+        If Ora Is Nothing Then
+            Ora = New Timer()
+            Ora.Interval = 50
+        End If
+        Ora.Start()
+    End Sub
+
+    Private Sub Ora_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ora.Tick
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible AndAlso Not lattak.Contains(f) AndAlso valaszok.Count > 0 Then
+                lattak.Add(f)
+                Dim a As String = valaszok.Dequeue()
+                ' Mono's message box draws its text itself and keeps it in msgbox_text.
+                Dim szoveg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Shown.Add(f.Text & "|" & If(szoveg IsNot Nothing, szoveg.GetValue(f), String.Join("|", (From c As Control In f.Controls Select c.Text))))
+                For Each c As Control In f.Controls
+                    If a.StartsWith("=") AndAlso TypeOf c Is TextBox Then c.Text = a.Substring(1)
+                Next
+                If a.StartsWith("=") Then a = "OK"
+                For Each c As Control In f.Controls
+                    If TypeOf c Is Button AndAlso c.Text = a Then
+                        CType(c, Button).PerformClick()
+                        Exit For
+                    End If
+                Next
+                Exit For
+            End If
+        Next
+        If valaszok.Count = 0 Then Ora.Stop()
+    End Sub
+
+End Module
