@@ -424,7 +424,7 @@ hiba:
                         If Zcvar(i).combobox.Text = Zcvar(i).combo_label10 Then
                             combotemp = Zcvar(i).combo_value10
                         End If
-                        If Zcvar(i).combobox.Text = Zcvar(i).combo_label10 Then
+                        If Zcvar(i).combobox.Text = Zcvar(i).combo_label11 Then
                             combotemp = Zcvar(i).combo_value11
                         End If
 
@@ -483,7 +483,7 @@ hiba:
                         If Zcvar(i).combobox.Text = Zcvar(i).combo_label10 Then
                             combotemp = Zcvar(i).combo_value10
                         End If
-                        If Zcvar(i).combobox.Text = Zcvar(i).combo_label10 Then
+                        If Zcvar(i).combobox.Text = Zcvar(i).combo_label11 Then
                             combotemp = Zcvar(i).combo_value11
                         End If
 

@@ -241,12 +241,12 @@ Partial Public Class Form1
         If Zcvar(id).a_ShowType = "colorname" Then
             Zcvar(id).textbox.Text = Zcvar(id).a_defaultVal
         End If
-        'FINDPATH ****************************************************
-        If Zcvar(id).a_ShowType = "findpath" Then
+        'PATHFIND ****************************************************
+        If Zcvar(id).a_ShowType = "pathfind" Then
             Zcvar(id).textbox.Text = Zcvar(id).a_defaultVal
         End If
-        'FINDFILE ****************************************************
-        If Zcvar(id).a_ShowType = "findfile" Then
+        'FILEFIND ****************************************************
+        If Zcvar(id).a_ShowType = "filefind" Then
             Zcvar(id).textbox.Text = Zcvar(id).a_defaultVal
         End If
         ''radio ******************************

@@ -12,13 +12,22 @@ Module Tweaker
         End Get
     End Property
 
+    ''' <summary>A new empty folder for one test's files.</summary>
+    Function NewFolder(ByVal name As String) As String
+        Dim p As String = Path.Combine(Dir, name)
+        If Directory.Exists(p) Then Directory.Delete(p, True)
+        Directory.CreateDirectory(p)
+        Return p
+    End Function
+
     ''' <summary>
     ''' Starts the tweaker as the program does: a fresh default instance Form1, shown, so that
     ''' Form1_Load reads the settings and game file beside the program. settings.set left by an
-    ''' earlier test is removed first.
+    ''' earlier test is removed first unless it is kept.
     ''' </summary>
-    Function Start() As Global.idTech345TW.Form1
-        File.Delete(Path.Combine(Dir, "settings.set"))
+    Function Start(Optional ByVal keepSettings As Boolean = False) As Global.idTech345TW.Form1
+        If Not keepSettings Then File.Delete(Path.Combine(Dir, "settings.set"))
+        Shown.Clear()
         With Global.idTech345TW.My.MyProject.Forms
             .Form1 = Nothing
             .Form2 = Nothing
@@ -39,7 +48,6 @@ Module Tweaker
     End Function
 
     Private ReadOnly valaszok As New Queue(Of String)
-    Private ReadOnly lattak As New List(Of Form)
     Private WithEvents Ora As Timer
     ''' <summary>Captions and texts shown by the dialogs answered so far.</summary>
     Public ReadOnly Shown As New List(Of String)
@@ -62,22 +70,25 @@ Module Tweaker
 
     Private Sub Ora_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ora.Tick
         For Each f As Form In Application.OpenForms
-            If f.Modal AndAlso f.Visible AndAlso Not lattak.Contains(f) AndAlso valaszok.Count > 0 Then
-                lattak.Add(f)
+            If f.Modal AndAlso f.Visible AndAlso valaszok.Count > 0 Then
                 Dim a As String = valaszok.Dequeue()
                 ' Mono's message box draws its text itself and keeps it in msgbox_text.
                 Dim szoveg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                 Shown.Add(f.Text & "|" & If(szoveg IsNot Nothing, szoveg.GetValue(f), String.Join("|", (From c As Control In f.Controls Select c.Text))))
-                For Each c As Control In f.Controls
-                    If a.StartsWith("=") AndAlso TypeOf c Is TextBox Then c.Text = a.Substring(1)
-                Next
-                If a.StartsWith("=") Then a = "OK"
-                For Each c As Control In f.Controls
-                    If TypeOf c Is Button AndAlso c.Text = a Then
-                        CType(c, Button).PerformClick()
-                        Exit For
-                    End If
-                Next
+                If a.StartsWith("=") Then
+                    ' An input box's text box, or a file dialog's file name box.
+                    For Each c As Control In f.Controls
+                        If TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown) Then c.Text = a.Substring(1)
+                    Next
+                    f.AcceptButton.PerformClick()
+                Else
+                    For Each c As Control In f.Controls
+                        If TypeOf c Is Button AndAlso c.Text = a Then
+                            CType(c, Button).PerformClick()
+                            Exit For
+                        End If
+                    Next
+                End If
                 Exit For
             End If
         Next
