@@ -122,6 +122,9 @@ Partial Public Class Form1
                             ' the next i.
                             On Error GoTo Wrongvalue
                             Zcvar(i).slider.Enabled = True
+                            ' Marks the value as given, so the tick below does not put the
+                            ' default in its place (DisableEnableSL).
+                            Zcvar(i).tag = "1"
                             Zcvar(i).checkbox1.Checked = True
                             Zcvar(i).textbox.ReadOnly = False
                             ' The slider holds the textbox value divided by slider_szorzo; with

@@ -88,16 +88,16 @@ Partial Public Class Form1
                                 Zcvar(i).numUD.Enabled = True
                                 Zcvar(i).checkbox1.Checked = True
                                 Dim j As Integer
-                                ' Every "." becomes ",", so the decimal part uses a comma. The
-                                ' text keeps the same length, so the loop bounds computed at the
-                                ' start stay correct.
+                                ' Every "." becomes the machine's decimal separator (NWNFormat).
+                                ' The text keeps the same length, so the loop bounds computed at
+                                ' the start stay correct.
                                 For j = 1 To Len(Zcvar(i).textbox.Text)
                                     If Mid(Zcvar(i).textbox.Text, j, 1) = "." Then
-                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & "," & Mid(Zcvar(i).textbox.Text, j + 1))
+                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & NWNFormat & Mid(Zcvar(i).textbox.Text, j + 1))
                                     End If
                                 Next
                                 ' CInt reads the text with the current culture, which is why dots
-                                ' were turned into commas first. The result is rounded to a whole
+                                ' were turned into its separator first. The result is rounded to a whole
                                 ' number. Text that is not a number, or a result outside the
                                 ' NumericUpDown's Minimum and Maximum, raises an error here.
                                 Zcvar(i).numUD.Value = CInt(Zcvar(i).textbox.Text) 'numericUpdown ertekenek beallitasa
@@ -437,19 +437,22 @@ Partial Public Class Form1
                                 Dim j As Integer
                                 For j = 1 To Len(Zcvar(i).textbox.Text)
                                     If Mid(Zcvar(i).textbox.Text, j, 1) = "." Then
-                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & "," & Mid(Zcvar(i).textbox.Text, j + 1))
+                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & NWNFormat & Mid(Zcvar(i).textbox.Text, j + 1))
                                     End If
 
                                 Next
                                 On Error GoTo Skip1
 
-                                ' The text was converted to use a comma above. It is divided by
+                                ' The text was converted to the machine's separator above. It is divided by
                                 ' slider_szorzo and the result goes into the slider's whole-number
                                 ' Value. For example, "0,75" with a slider_szorzo of 0.01 gives
                                 ' 75. If the result is outside the slider's range, or the text is
                                 ' not a number, the error jumps to Skip1. In that case the
                                 ' checkbox and ReadOnly steps below do not run.
                                 Zcvar(i).slider.Value = Zcvar(i).textbox.Text / Zcvar(i).slider_szorzo
+                                ' Marks the value as given, so the tick does not put the default
+                                ' in its place (DisableEnableSL).
+                                Zcvar(i).tag = "1"
                                 Zcvar(i).checkbox1.Checked = True
                                 Zcvar(i).textbox.ReadOnly = False
                             End If
