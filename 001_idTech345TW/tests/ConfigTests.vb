@@ -32,7 +32,7 @@ Public Class ConfigTests
     <Fact>
     Sub ApplyWithQuotingOffWritesNoQuotationMarks()
         Dim f = Tweaker.Start()
-        f.GetType().GetField("macskakorom", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, False)
+        SetField(f, "macskakorom", False)
         SetSome(f)
         f.Button2.PerformClick()
         Assert.EndsWith(vbCrLf & "seta r_customwidth 1920", f.ConfigFile.Text)
@@ -51,18 +51,6 @@ Public Class ConfigTests
         Assert.Equal(cel, f.lastSavedPath)
     End Sub
 
-    Private Shared Function Automatic(ByVal f As Form1, ByVal ParamArray answers() As String) As String
-        Dim mappa As String = Tweaker.NewFolder("auto")
-        f.ConfigSavePath1part1 = mappa
-        SetSome(f)
-        f.Button5.PerformClick()
-        Assert.True(Form2Of().Visible)
-        Tweaker.Answer(answers)
-        Form2Of().Button2.PerformClick()
-        Assert.False(Form2Of().Visible)
-        Return mappa
-    End Function
-
     Private Shared Function Form2Of() As Form2
         Return Global.idTech345TW.My.MyProject.Forms.Form2
     End Function
@@ -70,9 +58,16 @@ Public Class ConfigTests
     <Fact>
     Sub CreateConfigWritesToBothSavePaths()
         Dim f = Tweaker.Start()
+        Dim mappa As String = Tweaker.NewFolder("auto")
         Dim masodik As String = Tweaker.NewFolder("auto2")
+        f.ConfigSavePath1part1 = mappa
         f.ConfigSavePath2part1 = masodik
-        Dim mappa = Automatic(f, "OK", "OK")
+        SetSome(f)
+        f.Button5.PerformClick()
+        Assert.True(Form2Of().Visible)
+        Tweaker.Answer("OK", "OK")
+        Form2Of().Button2.PerformClick()
+        Assert.False(Form2Of().Visible)
         Assert.Contains("seta r_customwidth ""1920""", File.ReadAllText(Path.Combine(mappa, "autoexec.cfg")))
         Assert.True(File.Exists(Path.Combine(masodik, "autoexec.cfg")))
     End Sub

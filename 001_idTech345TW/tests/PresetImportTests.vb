@@ -79,7 +79,7 @@ Public Class PresetImportTests
     <Fact>
     Sub ImportWithoutClearOrQuotationMarksKeepsTheOtherSettings()
         Dim f = Tweaker.Start()
-        f.GetType().GetField("macskakorom", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, False)
+        SetField(f, "macskakorom", False)
         f.Zcvar(9).textbox.Text = "9"
         Assert.Equal("Import|Imported 1 settings.", Import(f, "No", "seta r_customwidth 1280"))
         Assert.Equal("1280", f.Zcvar(6).textbox.Text)

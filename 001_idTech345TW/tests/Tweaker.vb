@@ -43,9 +43,9 @@ Module Tweaker
         Return target.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, args)
     End Function
 
-    Function Field(ByVal target As Object, ByVal name As String) As Object
-        Return target.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(target)
-    End Function
+    Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(target, value)
+    End Sub
 
     Private ReadOnly valaszok As New Queue(Of String)
     Private WithEvents Ora As Timer
