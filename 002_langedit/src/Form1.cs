@@ -203,7 +203,7 @@ namespace langedit
 			this.SaveFileDialog1.Filter = "Game file (*.tgf)|*.tgf|All files (*.*)|*.*";
 			this.SaveFileDialog1.FileName = Path.GetFileName(FilePath ?? "game.tgf");
 			if (Lines.Count > 0 && this.SaveFileDialog1.ShowDialog(this) == DialogResult.OK)
-				SaveTgf(this.SaveFileDialog1.FileName);
+				SaveTgf(FilePath = this.SaveFileDialog1.FileName);
 		}
 
 		// Edit UI language: the interface texts are header lines 2-62; OK keeps the edits.
@@ -226,6 +226,7 @@ namespace langedit
 		{
 			this.TrackBar1.Minimum = (int)this.NumericUpDown4.Value;
 			this.TrackBar1.Maximum = (int)this.NumericUpDown5.Value;
+			this.TrackBar1.Value = Math.Min(Math.Max(this.TrackBar1.Value, this.TrackBar1.Minimum), this.TrackBar1.Maximum);
 			this.Label30.Text = (this.TrackBar1.Value * Num(this.TextBox27.Text)).ToString();
 		}
 

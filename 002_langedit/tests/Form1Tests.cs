@@ -38,21 +38,26 @@ public class Form1Tests : IDisposable
 		return path;
 	}
 
-	// Edits the interface texts in the UI language window opened by Button16, then clicks its OK.
-	void EditUiLanguage(Func<string, string> edit)
+	// Clicks opener and answers, from a timer, the modal window it opens.
+	void Answer(Button opener, Action<Form> answer)
 	{
 		var timer = new Timer { Interval = 100 };
 		timer.Tick += (s, e) =>
 		{
-			var f = Application.OpenForms.OfType<Form2>().FirstOrDefault();
+			var f = Application.OpenForms.Cast<Form>().FirstOrDefault(o => o != form);
 			if (f == null) return;
 			timer.Stop();
-			f.TextBox1.Text = edit(f.TextBox1.Text);
-			f.Button1.PerformClick();
+			answer(f);
 		};
 		timer.Start();
-		form.Button16.PerformClick();
+		opener.PerformClick();
 		timer.Dispose();
+	}
+
+	// Edits the interface texts in the UI language window opened by Button16, then clicks its OK.
+	void EditUiLanguage(Func<string, string> edit)
+	{
+		Answer(form.Button16, f => { var w = (Form2)f; w.TextBox1.Text = edit(w.TextBox1.Text); w.Button1.PerformClick(); });
 	}
 
 	[Fact]
@@ -136,10 +141,31 @@ public class Form1Tests : IDisposable
 		form.LoadTgf(MakeTgf());
 		form.ListBox1.SelectedIndex = 2;
 		form.Button13.PerformClick();
-		Assert.Equal(new[] { 2, 10 }, new[] { form.TrackBar1.Minimum, form.TrackBar1.Maximum });
+		Assert.Equal(new[] { 2, 10, 2 }, new[] { form.TrackBar1.Minimum, form.TrackBar1.Maximum, form.TrackBar1.Value });
+		Assert.Equal((2 * 0.5m).ToString(), form.Label30.Text);
 		form.TrackBar1.Value = 7;
 		form.Button13.PerformClick();
 		Assert.Equal((7 * 0.5m).ToString(), form.Label30.Text);
+		// Another slider's range ends below the position: the position moves to its largest value.
+		form.NumericUpDown5.Value = 5;
+		form.Button13.PerformClick();
+		Assert.Equal((5 * 0.5m).ToString(), form.Label30.Text);
+	}
+
+	[Fact]
+	public void SaveAsBecomesTheFileThatSaveWrites()
+	{
+		string first = MakeTgf(), second = Path.Combine(dir, "second.tgf");
+		form.LoadTgf(first);
+		Answer(form.Button3, f =>
+		{
+			f.Controls.OfType<ComboBox>().First(c => c.Text == "small.tgf").Text = second;
+			f.Controls.OfType<Button>().First(b => b.Text == "Save").PerformClick();
+		});
+		form.TextBox3.Text = "edited label";
+		form.Button14.PerformClick();
+		Assert.Contains("edited label", File.ReadAllLines(second));
+		Assert.DoesNotContain("edited label", File.ReadAllLines(first));
 	}
 
 	[Fact]
