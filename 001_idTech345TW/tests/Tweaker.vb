@@ -27,6 +27,9 @@ Module Tweaker
     ''' </summary>
     Function Start(Optional ByVal keepSettings As Boolean = False) As Global.idTech345TW.Form1
         If Not keepSettings Then File.Delete(Path.Combine(Dir, "settings.set"))
+        ' Mono's file dialogs open in the folder they showed last (~/.mono/mwf_config), or, when that
+        ' folder is gone, in ~/Desktop after an error message: here they open beside the program.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, New Object() {"FileDialog", "LastFolder", Dir})
         Shown.Clear()
         With Global.idTech345TW.My.MyProject.Forms
             .Form1 = Nothing

@@ -13,6 +13,9 @@ public class Form1Tests : IDisposable
 	public Form1Tests()
 	{
 		Directory.CreateDirectory(dir);
+		// Mono's file dialogs open in the folder they showed last (~/.mono/mwf_config), or, when that
+		// folder is gone, in ~/Desktop after an error message: here they open in this test's folder.
+		typeof(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(null, new object[] { "FileDialog", "LastFolder", dir });
 		form.Show();
 	}
 
@@ -38,16 +41,18 @@ public class Form1Tests : IDisposable
 		return path;
 	}
 
-	// Clicks opener and answers, from a timer, the modal window it opens.
+	// Clicks opener and answers, from a timer, the modal window it opens. A window still open
+	// 5 s later (a message box, say) is closed, so that a failing test fails instead of hanging.
 	void Answer(Button opener, Action<Form> answer)
 	{
+		int ticks = 0;
 		var timer = new Timer { Interval = 100 };
 		timer.Tick += (s, e) =>
 		{
-			var f = Application.OpenForms.Cast<Form>().FirstOrDefault(o => o != form);
+			var f = Application.OpenForms.Cast<Form>().LastOrDefault(o => o != form && o.Visible);
 			if (f == null) return;
-			timer.Stop();
-			answer(f);
+			if (ticks++ == 0) answer(f);
+			else if (ticks > 50) f.Close();
 		};
 		timer.Start();
 		opener.PerformClick();
