@@ -317,7 +317,7 @@ Partial Public Class Form1
                         ' length never changes.
                         For j = 1 To Len(sliderTemp)
                             If Mid(sliderTemp, j, 1) = "," Then
-                                sliderTemp = Mid(Zcvar(i).textbox.Text, 1, j - 1) & Elvalaszto & Mid(Zcvar(i).textbox.Text, j + 1)
+                                sliderTemp = Mid(sliderTemp, 1, j - 1) & Elvalaszto & Mid(sliderTemp, j + 1)
                             End If
                         Next
                     End If
@@ -327,7 +327,7 @@ Partial Public Class Form1
                     If Elvalaszto = "," Then
                         For k = 1 To Len(sliderTemp)
                             If Mid(sliderTemp, k, 1) = "." Then
-                                sliderTemp = Mid(Zcvar(i).textbox.Text, 1, k - 1) & Elvalaszto & Mid(Zcvar(i).textbox.Text, k + 1)
+                                sliderTemp = Mid(sliderTemp, 1, k - 1) & Elvalaszto & Mid(sliderTemp, k + 1)
                             End If
                         Next
                     End If

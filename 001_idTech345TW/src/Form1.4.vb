@@ -208,6 +208,7 @@ Partial Public Class Form1
             saveSettings()
             oRead.Close()
         Else
+            oRead.Close()
             ' This file's strings were never read, so the error text comes from Str values already
             ' in memory from an earlier load.
             MessageBox.Show(Str(7), Str(5), MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -561,13 +562,16 @@ hiba:
 
             Next
 
-            ' Any error while writing the file ends the method without a message.
+            ' Any error while writing the file ends the method with the message that a config
+            ' could not be saved.
             On Error GoTo hiba2
             oWrite = File.CreateText(SaveFileDialog1.FileName)
             oWrite.WriteLine(saveBox.Text)
             oWrite.Close()
         End If
+        Exit Sub
 hiba2:
+        MessageBox.Show(Str(33))
     End Sub
 
 End Class

@@ -34,6 +34,9 @@ Partial Public Class Form1
                 ' value line, in Zcvar order. A type this loop doesn't know uses up only its own
                 ' line, so the next value line is read as a type.
                 For i = 0 To cvarcount - 1
+                    ' A value that fails to convert jumps to Wrongvalue, leaving the rest of that
+                    ' entry undone and going on with the next i.
+                    On Error GoTo Wrongvalue
                     temp1 = ""
                     temp2 = ""
                     temp1 = oRead.ReadLine 'Loading only type
@@ -117,9 +120,6 @@ Partial Public Class Form1
                         ' "****NOVALUE**" marks an entry saved as unchecked; it clears the box and
                         ' disables the slider.
                         If Zcvar(i).textbox.Text <> "****NOVALUE**" Then 'if there is no novalue string
-                            ' Once this runs, a failing conversion later in the loop jumps to
-                            ' Wrongvalue, leaving the rest of that entry undone and going on with
-                            ' the next i.
                             On Error GoTo Wrongvalue
                             Zcvar(i).slider.Enabled = True
                             ' Marks the value as given, so the tick below does not put the
@@ -150,6 +150,8 @@ Partial Public Class Form1
                         combotemp = ""
                     End If
 Wrongvalue:
+                    ' Ends a failed entry's error, so the next entry's failure is caught as well.
+                    On Error GoTo -1
                 Next 'Next i
 
             Else

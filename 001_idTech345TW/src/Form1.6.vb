@@ -19,8 +19,9 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ImportConfigfile(ByVal path As String)
 
-        ' OpenText raises an error if the file cannot be opened. The reader is closed below only
-        ' when the whole file has been read.
+        ' OpenText raises an error if the file cannot be opened. After that, a value that fails to
+        ' convert jumps to Skip1, which moves on to the next setting, so the whole file is read
+        ' and the reader is closed below.
         oRead = File.OpenText(path)
 
         ' The count starts at zero for each import, so the message covers only this file.
@@ -41,11 +42,13 @@ Partial Public Class Form1
                     ' line can fill more than one control. Zcvar must hold at least cvarcount
                     ' entries.
                     For i = 0 To cvarcount - 1
+                        On Error GoTo Skip1
                         ' Only the first characters of the line are compared, as many as "prefix
-                        ' name" has. A line for a longer setting name that begins with the same
-                        ' text also matches. The comparison at the next line ignores case.
+                        ' name" has, and a space must follow them, so a line for a longer setting
+                        ' name that begins with the same text does not match. The comparison at
+                        ' the next line ignores case.
                         importbuffer2 = Mid(importbuffer, 1, Len(Zcvar(i).a_prefix & " " & Zcvar(i).a_Name))
-                        If UCase(Zcvar(i).a_prefix & " " & Zcvar(i).a_Name) = UCase(importbuffer2) Then
+                        If UCase(Zcvar(i).a_prefix & " " & Zcvar(i).a_Name) = UCase(importbuffer2) And Mid(importbuffer, Len(importbuffer2) + 1, 1) = " " Then
                             If Not macskakorom Then
                                 ' When macskakorom is not set, the value is everything after the
                                 ' key, one more character, and the egyenloKarakter text. With an
@@ -417,10 +420,6 @@ Partial Public Class Form1
                             If Zcvar(i).a_ShowType = "slider" Then
 
                                 cvarsFound = cvarsFound + 1
-                                ' From this point on, any run-time error in this procedure jumps
-                                ' to Skip1, which moves on to the next setting. This includes
-                                ' errors from later numericupdown lines, because the handler stays
-                                ' set until the procedure ends.
                                 On Error GoTo Skip1
                                 If Not macskakorom Then
                                     Zcvar(i).textbox.Text = import_ertekMacskaNelkul
@@ -458,6 +457,8 @@ Partial Public Class Form1
                             End If
                         End If
 Skip1:
+                        ' Ends a failed setting's error, so the next failure is caught as well.
+                        On Error GoTo -1
                     Next
                     '---------------------------------------------
                 End If
@@ -479,14 +480,13 @@ Skip1:
         ' Assigning the DialogResult to a String gives its number: "6" is Yes and "7" is No.
         ' Cancel gives "2", which matches neither branch, so nothing is opened.
         If msgAnswer = "6" Then
-            ' Yes calls clearAll before a file is chosen. This happens even if the file dialog is
-            ' then cancelled.
-            clearAll()
             ' The filter has the form "label (*ext)|*ext". kiterjesztes has to carry its own
             ' leading dot, because only "*" is added in front of it.
             OpenFileDialog1.Filter = Str(20) & " (*" & kiterjesztes & ")|*" & kiterjesztes
             OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath 'ez csak nem doksision variant
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then
+                ' Yes clears all settings once a file is chosen, so a cancelled dialog keeps them.
+                clearAll()
                 ImportConfigfile(OpenFileDialog1.FileName)
                 ' applyConfig runs only after a file was picked and fully read.
                 applyConfig()

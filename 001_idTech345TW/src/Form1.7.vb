@@ -96,7 +96,8 @@ Partial Public Class Form1
             oRead = File.OpenText(OpenFileDialog1.FileName)
             ''First line inscription, the second the author
             oRead.ReadLine()
-            ' This skips the marker and author lines, so the message below shows the third line.
+            ' This skips the marker and the second line, so the message below shows the third
+            ' line, the note on the file that Loadgamefile shows as the author.
             oRead.ReadLine()
             MessageBox.Show(Str(29), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             MessageBox.Show(oRead.ReadLine, "Language file information", MessageBoxButtons.OK)

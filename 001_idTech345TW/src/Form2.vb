@@ -209,8 +209,8 @@ Public Class Form2
         SaveFileDialog1.DefaultExt = Form1.kiterjesztes
         SaveFileDialog1.Title = Form1.Str(32)
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Stores the full chosen file name, which is used later as the starting location.
-            Form1.lastSavedPath = SaveFileDialog1.FileName
+            ' Stores the chosen file's folder, which is used later as the starting location.
+            Form1.lastSavedPath = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
             Form1.writeConfig(SaveFileDialog1.FileName)
         End If
 

@@ -48,7 +48,7 @@ Public Class ConfigTests
         f.Button5.PerformClick()
         Assert.Equal(f.ConfigFile.Text & Environment.NewLine, File.ReadAllText(cel))
         Assert.Contains("seta r_customwidth ""1920""", f.ConfigFile.Text)
-        Assert.Equal(cel, f.lastSavedPath)
+        Assert.Equal(Path.GetDirectoryName(cel), f.lastSavedPath)
     End Sub
 
     Private Shared Function Form2Of() As Form2

@@ -37,6 +37,28 @@ Public Class PresetImportTests
         Assert.Contains("seta r_mode ""9""", f.ConfigFile.Text)
     End Sub
 
+    <Fact>
+    Sub PresetWithTwoBadSliderValuesLoadsTheOtherSettings()
+        Dim f = Tweaker.Start()
+        Dim prs As String = Path.Combine(Tweaker.NewFolder("preset"), "bad.prs")
+        File.WriteAllLines(prs, {"TWEAKERPRESET", "1", "", "label", "combo", "6", "combo2", "GL_NEAREST", "radio", "2",
+                                 "slider", "99", "numericupdown", "120", "text", "1280", "label", "text", "^2Me", "text", "7",
+                                 "text", "/g", "text", "h.txt", "label", "slider", "abc", "combo", "44", "radio", "1", "numericupdown", "30"})
+        Tweaker.Answer("=" & prs)
+        f.Button8.PerformClick()
+        Assert.Equal(120D, f.Zcvar(5).numUD.Value)
+        Assert.Equal("High (44 kHz)", f.Zcvar(14).combobox.Text)
+        Assert.Equal(30D, f.Zcvar(16).numUD.Value)
+    End Sub
+
+    <Fact>
+    Sub PresetSavedWhereNoFileCanBeWrittenSaysSo()
+        Dim f = Tweaker.Start()
+        Tweaker.Answer("=/proc/mine.prs", "=", "OK")
+        f.Button7.PerformClick()
+        Assert.Equal("|The config could not be saved.", Tweaker.Shown.Last())
+    End Sub
+
     <Theory>
     <InlineData("SOMETHING", "Error|This is not a valid file.")>
     <InlineData("TWEAKERPRESET" & vbCrLf & "2", "Error|This preset was made for another version.")>
@@ -74,6 +96,13 @@ Public Class PresetImportTests
         Assert.Equal("Nearest", f.Zcvar(2).combobox.Text)
         Assert.Equal("", f.Zcvar(9).textbox.Text)
         Assert.Contains("seta r_gamma ""1.5""", f.ConfigFile.Text)
+    End Sub
+
+    <Fact>
+    Sub ImportWithTwoBadSliderValuesReadsTheRestOfTheFile()
+        Dim f = Tweaker.Start()
+        Assert.Equal("Import|Imported 3 settings.", Import(f, "No", "seta r_gamma ""99""", "seta s_volume ""abc""", "seta s_khz ""44"""))
+        Assert.Equal("High (44 kHz)", f.Zcvar(14).combobox.Text)
     End Sub
 
     <Fact>

@@ -31,6 +31,7 @@ Module Tweaker
         ' folder is gone, in ~/Desktop after an error message: here they open beside the program.
         GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, New Object() {"FileDialog", "LastFolder", Dir})
         Shown.Clear()
+        valaszok.Clear()                                      ' answers a failed test left unused
         With Global.idTech345TW.My.MyProject.Forms
             .Form1 = Nothing
             .Form2 = Nothing
