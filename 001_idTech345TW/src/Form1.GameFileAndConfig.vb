@@ -156,7 +156,7 @@ Partial Public Class Form1
                 ' An empty or missing field 42 becomes "1", so the separator pass below always has
                 ' text to work on; field 44 gets the same treatment.
                 If temporary(42) = "" Then
-                    temporary(42) = 1
+                    temporary(42) = "1"
                 End If
                 If temporary(42) <> "" Then
                     ' Both "." and "," are changed to the separator held in NWNFormat, so "0.5"
@@ -180,7 +180,7 @@ Partial Public Class Form1
                     Next
                 End If
                 If temporary(44) = "" Then
-                    temporary(44) = 1
+                    temporary(44) = "1"
                 End If
                 If temporary(44) <> "" Then
                     For i = 1 To Len(temporary(44))
@@ -259,7 +259,6 @@ Partial Public Class Form1
     Private Sub clearAll()
 
         For i = 0 To cvarcount - 1
-            i = i
 
             If Zcvar(i).a_ShowType = "text" Then
                 Zcvar(i).textbox.Text = ""

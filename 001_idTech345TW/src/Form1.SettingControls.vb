@@ -260,20 +260,19 @@ Partial Public Class Form1
         End If
         'NUMERIC UPDOWN ****************************************************
         If Zcvar(id).a_ShowType = "numericupdown" And Zcvar(id).a_defaultVal <> "" Then
-            ' The integer 1 converts to True.
-            Zcvar(id).checkbox1.Checked = 1
-            Zcvar(id).numUD.Enabled = 1
+            Zcvar(id).checkbox1.Checked = True
+            Zcvar(id).numUD.Enabled = True
             ' CDbl throws if the default is not a number in the current culture.
             Zcvar(id).numUD.Value = CDbl(Zcvar(id).a_defaultVal)
         End If
         'SLIDER ****************************************************
         If Zcvar(id).a_ShowType = "slider" And Zcvar(id).a_defaultVal <> "" Then
-            Zcvar(id).checkbox1.Checked = 1
-            Zcvar(id).slider.Enabled = 1
+            Zcvar(id).checkbox1.Checked = True
+            Zcvar(id).slider.Enabled = True
             ' As in DisableEnableSL, the stored value is divided by slider_szorzo to get the
             ' position.
             Zcvar(id).slider.Value = CDbl(Zcvar(id).a_defaultVal) / Zcvar(id).slider_szorzo
-            Zcvar(id).textbox.ReadOnly = 0
+            Zcvar(id).textbox.ReadOnly = False
             Zcvar(id).textbox.Text = Zcvar(id).slider.Value * Zcvar(id).slider_szorzo
 
         End If

@@ -53,12 +53,10 @@ Partial Public Class Form1
         ' resize it.
         Me.MaximumSize = Me.Size
         Me.MinimumSize = Me.Size
-        Dim ptt As System.Drawing.Icon
 
         ' Without an icon.ico beside the executable the form keeps its default icon.
         If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\icon.ico") Then
-            ptt = New System.Drawing.Icon(My.Application.Info.DirectoryPath & "\icon.ico")
-            Me.Icon = ptt
+            Me.Icon = New System.Drawing.Icon(My.Application.Info.DirectoryPath & "\icon.ico")
         End If
 
         loadParameters()
@@ -264,9 +262,6 @@ Partial Public Class Form1
             ExecCommandPart1 = oRead.ReadLine
             ExecCommandPart2 = oRead.ReadLine
 
-            ' The variable is cleared first so that an earlier value cannot match the tokens
-            ' below.
-            UNIVERSALTEMP = ""
             UNIVERSALTEMP = oRead.ReadLine
             If UNIVERSALTEMP = "PresetNotes_true" Then
                 EnablePresetNotes = True
