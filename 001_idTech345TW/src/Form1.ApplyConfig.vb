@@ -345,9 +345,9 @@ Partial Public Class Form1
         applyConfig()
     End Sub
 
-    Private Sub addline(ByVal str As String)
+    Private Sub addline(ByVal line As String)
         ' Prepends a line break, so appending to an empty box leaves a blank first line.
-        ConfigFile.Text &= vbCrLf & str
+        ConfigFile.Text &= vbCrLf & line
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs)

@@ -6,7 +6,7 @@ Partial Public Class Form1
     Friend WithEvents PicBuffer As System.Windows.Forms.PictureBox
     Friend WithEvents TestTbar As System.Windows.Forms.TrackBar
 
-    Private Const test2 As String = "1,1"
+    Private Const decimalCommaSample As String = "1,1"
     Private autoexecTemp As String
 
     ''' <summary>
@@ -98,16 +98,16 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The separator stays "," only if converting test2 and assigning it to TestTbar both succeed.
-    ''' Any exception, from parsing or from a value outside the track bar's range, switches it to
-    ''' ".".
+    ''' The separator stays "," only if converting decimalCommaSample and assigning it to TestTbar
+    ''' both succeed. Any exception, from parsing or from a value outside the track bar's range,
+    ''' switches it to ".".
     ''' </summary>
     Private Sub checkNWNFormat()
 
         NWNFormat = ","
 
         Try
-            TestTbar.Value = CInt(CDbl(test2))
+            TestTbar.Value = CInt(CDbl(decimalCommaSample))
         Catch ex As Exception
             NWNFormat = "."
         End Try

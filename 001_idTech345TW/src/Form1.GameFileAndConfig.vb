@@ -6,16 +6,16 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Dim NWNFormat As String
-    Dim tempStr(0) As String
+    Dim colorWindowTitle(0) As String
     Dim combotemp As String
 
     Public Zcvar() As Cvar
     Dim temp1 As String
 
-    Dim temp4 As String
-    Dim inputboxtemp As String
+    Dim authorNote As String
+    Dim presetNote As String
     Dim oWrite As IO.StreamWriter
-    Dim temporary(44) As String
+    Dim blockLines(44) As String
     Dim msgAnswer As String
 
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
@@ -51,12 +51,12 @@ Partial Public Class Form1
         If oRead.ReadLine = "ellenorzes" Then
 
             oRead.ReadLine()
-            temp4 = oRead.ReadLine
-            If temp4 <> "" Then
+            authorNote = oRead.ReadLine
+            If authorNote <> "" Then
                 If showAuthor Then
                     ' The author note is shown only when it is not empty and the caller asks for
                     ' it.
-                    MessageBox.Show(temp4)
+                    MessageBox.Show(authorNote)
                 End If
             End If
             GroupBox1.Text = oRead.ReadLine
@@ -81,8 +81,8 @@ Partial Public Class Form1
             Form2.Button1.Text = oRead.ReadLine
             Form2.Button2.Text = oRead.ReadLine
             Form3.Button1.Text = oRead.ReadLine
-            ' This line is consumed to keep the later lines in place.
-            tempStr(0) = oRead.ReadLine
+            ' The title of the colour code window (showColorcode).
+            colorWindowTitle(0) = oRead.ReadLine
             ' Form4, Form5 and Form6 reuse the caption just read for Form3, so they have no lines
             ' of their own in the file.
             Form4.Button1.Text = Form3.Button1.Text
@@ -151,56 +151,56 @@ Partial Public Class Form1
             ' final block leaves the missing lines as Nothing, which compares equal to "" below.
             While oRead.Peek <> -1
                 For i = 1 To 44
-                    temporary(i) = oRead.ReadLine
+                    blockLines(i) = oRead.ReadLine
                 Next
                 ' An empty or missing field 42 becomes "1", so the separator pass below always has
                 ' text to work on; field 44 gets the same treatment.
-                If temporary(42) = "" Then
-                    temporary(42) = "1"
+                If blockLines(42) = "" Then
+                    blockLines(42) = "1"
                 End If
-                If temporary(42) <> "" Then
+                If blockLines(42) <> "" Then
                     ' Both "." and "," are changed to the separator held in NWNFormat, so "0.5"
                     ' becomes "0,5" when NWNFormat is ",". Any other NWNFormat leaves the text
                     ' unchanged.
-                    For i = 1 To Len(temporary(42))
+                    For i = 1 To Len(blockLines(42))
                         If NWNFormat = "," Then
 
-                            If Mid(temporary(42), i, 1) = "." Then
-                                temporary(42) = Mid(temporary(42), 1, i - 1) & NWNFormat & Mid(temporary(42), i + 1)
+                            If Mid(blockLines(42), i, 1) = "." Then
+                                blockLines(42) = Mid(blockLines(42), 1, i - 1) & NWNFormat & Mid(blockLines(42), i + 1)
                             End If
                         End If
 
                         If NWNFormat = "." Then
 
-                            If Mid(temporary(42), i, 1) = "," Then
-                                temporary(42) = Mid(temporary(42), 1, i - 1) & NWNFormat & Mid(temporary(42), i + 1)
+                            If Mid(blockLines(42), i, 1) = "," Then
+                                blockLines(42) = Mid(blockLines(42), 1, i - 1) & NWNFormat & Mid(blockLines(42), i + 1)
                             End If
                         End If
 
                     Next
                 End If
-                If temporary(44) = "" Then
-                    temporary(44) = "1"
+                If blockLines(44) = "" Then
+                    blockLines(44) = "1"
                 End If
-                If temporary(44) <> "" Then
-                    For i = 1 To Len(temporary(44))
+                If blockLines(44) <> "" Then
+                    For i = 1 To Len(blockLines(44))
                         If NWNFormat = "," Then
 
-                            If Mid(temporary(44), i, 1) = "." Then
-                                temporary(44) = Mid(temporary(44), 1, i - 1) & NWNFormat & Mid(temporary(44), i + 1)
+                            If Mid(blockLines(44), i, 1) = "." Then
+                                blockLines(44) = Mid(blockLines(44), 1, i - 1) & NWNFormat & Mid(blockLines(44), i + 1)
                             End If
                         End If
 
                         If NWNFormat = "." Then
 
-                            If Mid(temporary(44), i, 1) = "," Then
-                                temporary(44) = Mid(temporary(44), 1, i - 1) & NWNFormat & Mid(temporary(44), i + 1)
+                            If Mid(blockLines(44), i, 1) = "," Then
+                                blockLines(44) = Mid(blockLines(44), 1, i - 1) & NWNFormat & Mid(blockLines(44), i + 1)
                             End If
                         End If
 
                     Next
                 End If
-                CreateCvar(temporary(1), temporary(2), temporary(3), temporary(4), temporary(5), temporary(6), temporary(7), temporary(8), temporary(9), temporary(10), temporary(11), temporary(12), temporary(13), temporary(14), temporary(15), temporary(16), temporary(17), temporary(18), temporary(19), temporary(20), temporary(21), temporary(22), temporary(23), temporary(24), temporary(25), temporary(26), temporary(27), temporary(28), temporary(29), temporary(30), temporary(31), temporary(32), temporary(33), temporary(34), temporary(35), temporary(36), temporary(37), temporary(38), temporary(39), temporary(40), temporary(41), temporary(42), temporary(43), temporary(44))
+                CreateCvar(blockLines(1), blockLines(2), blockLines(3), blockLines(4), blockLines(5), blockLines(6), blockLines(7), blockLines(8), blockLines(9), blockLines(10), blockLines(11), blockLines(12), blockLines(13), blockLines(14), blockLines(15), blockLines(16), blockLines(17), blockLines(18), blockLines(19), blockLines(20), blockLines(21), blockLines(22), blockLines(23), blockLines(24), blockLines(25), blockLines(26), blockLines(27), blockLines(28), blockLines(29), blockLines(30), blockLines(31), blockLines(32), blockLines(33), blockLines(34), blockLines(35), blockLines(36), blockLines(37), blockLines(38), blockLines(39), blockLines(40), blockLines(41), blockLines(42), blockLines(43), blockLines(44))
             End While
             ' The path is recorded and the settings are saved only after every block has been
             ' parsed.
@@ -349,8 +349,8 @@ hiba:
             If EnablePresetNotes Then
                 ' InputBox returns "" on Cancel, so the note line is always written, possibly
                 ' empty.
-                inputboxtemp = InputBox(Str(38), Str(37), "")
-                addlineSavebox(inputboxtemp)
+                presetNote = InputBox(Str(38), Str(37), "")
+                addlineSavebox(presetNote)
             Else
                 addlineSavebox("")
 

@@ -5,7 +5,7 @@ Partial Public Class Form1
 
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
 
-    Private temp11 As String
+    Private storedLanguageFile As String
     'FILES
     Private tempCvarname As String
     Private tempDescription As String
@@ -22,12 +22,12 @@ Partial Public Class Form1
         ' An empty file gives Nothing here, which fails this check and shows the error.
         If oRead.ReadLine() = "TWEAKERPRESET" Then 'Is it our file?
             If oRead.ReadLine = presetVersion Then 'OK, preset version ok
-                inputboxtemp = oRead.ReadLine  'Note
-                If inputboxtemp <> "" Then 'any note?
+                presetNote = oRead.ReadLine  'Note
+                If presetNote <> "" Then 'any note?
                     ' The note line is read even when notes are off, so the following lines stay
                     ' in step.
                     If EnablePresetNotes = True Then
-                        MessageBox.Show(inputboxtemp, Str(37), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(presetNote, Str(37), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                 End If
                 ' After the header, version and note lines, each cvar takes a type line plus a
@@ -221,11 +221,11 @@ Wrongvalue:
         On Error Resume Next
         oRead = File.OpenText(My.Application.Info.DirectoryPath + "\settings.set")
         lastSavedPath = oRead.ReadLine()
-        temp11 = oRead.ReadLine
+        storedLanguageFile = oRead.ReadLine
         oRead.Close()
         ' A stored language file is used only if it still exists; otherwise the current value
         ' stays.
-        If My.Computer.FileSystem.FileExists(temp11) Then CurrentLanguageFile = temp11
+        If My.Computer.FileSystem.FileExists(storedLanguageFile) Then CurrentLanguageFile = storedLanguageFile
         If CurrentLanguageFile = "" Then CurrentLanguageFile = gamefilepath
         If CurrentLanguageFile = " " Then CurrentLanguageFile = gamefilepath
         ' For a String, comparing with Nothing also matches "", so this repeats the empty-string

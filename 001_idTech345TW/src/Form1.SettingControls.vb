@@ -13,9 +13,9 @@ Partial Public Class Form1
         If oRead.ReadLine = "nyelviFajlEllenorzoszoveg" Then
             ' The second line holds the author text. It is shown only when showAuthor is set and
             ' the line is not empty.
-            temp4 = oRead.ReadLine
-            If temp4 <> "" Then
-                If showAuthor = True Then MessageBox.Show(temp4)
+            authorNote = oRead.ReadLine
+            If authorNote <> "" Then
+                If showAuthor = True Then MessageBox.Show(authorNote)
             End If
             ' Each later line is bound to a fixed control or Str slot. Inserting or removing a
             ' line shifts every text after it.
@@ -169,7 +169,7 @@ Partial Public Class Form1
         ' Closing first and then showing again reopens the colour form fresh.
         Form4.Close()
         Form4.Visible = True
-        Form4.Text = tempStr(0)
+        Form4.Text = colorWindowTitle(0)
         Form4.Button1.Text = Form3.Button1.Text
         Form4.Show()
         ' The setting index is stored after the form is shown.

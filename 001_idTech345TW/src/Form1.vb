@@ -2,7 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Dim internalVersion As String
-    Dim UNIVERSALTEMP As String
+    Dim presetNotesLine As String
     Public cvarcount, cur_page, cur_X, cur_Y, usedspace As Integer
     Dim temp3 As String
     Public Str(38) As String
@@ -262,12 +262,12 @@ Partial Public Class Form1
             ExecCommandPart1 = oRead.ReadLine
             ExecCommandPart2 = oRead.ReadLine
 
-            UNIVERSALTEMP = oRead.ReadLine
-            If UNIVERSALTEMP = "PresetNotes_true" Then
+            presetNotesLine = oRead.ReadLine
+            If presetNotesLine = "PresetNotes_true" Then
                 EnablePresetNotes = True
             End If
 
-            If UNIVERSALTEMP = "PresetNotes_false" Then
+            If presetNotesLine = "PresetNotes_false" Then
                 EnablePresetNotes = False
             End If
 

@@ -1,6 +1,6 @@
 Public Class Form2
     Public sikerult As Boolean = False
-    Private temp As String
+    Private typedLogin As String
     Private temp2 As String
     Private msgAnswer As String
     Private filenametemp As String
@@ -29,10 +29,10 @@ Public Class Form2
         temp2 = ""
 
         If Form1.LoginRequired Then 'save to user 1 path
-            temp = InputBox(Form1.Str(31))
+            typedLogin = InputBox(Form1.Str(31))
             ' InputBox returns "" for an empty entry or Cancel, and then this folder is skipped.
-            If temp <> "" Then
-                Form1.InGameLoginName = temp
+            If typedLogin <> "" Then
+                Form1.InGameLoginName = typedLogin
                 ' The layout is part1\login\part2\file, so each player login gets its own config
                 ' folder.
                 If System.IO.File.Exists(Form1.ConfigSavePath1part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath1part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
@@ -90,13 +90,13 @@ Public Class Form2
                 ' Reuses the login typed for the first folder, so the user is asked only once when
                 ' both folders need a login.
                 If Form1.InGameLoginName <> "" Then
-                    temp = Form1.InGameLoginName
+                    typedLogin = Form1.InGameLoginName
                 End If
                 If Form1.InGameLoginName = "" Then
-                    temp = InputBox(Form1.Str(31))
+                    typedLogin = InputBox(Form1.Str(31))
                 End If
-                If temp <> "" Then
-                    Form1.InGameLoginName = temp
+                If typedLogin <> "" Then
+                    Form1.InGameLoginName = typedLogin
                     If System.IO.File.Exists(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
                         msgAnswer = MessageBox.Show(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes + Form1.Str(35), Form1.Str(34), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
                         If msgAnswer = "6" Then 'yes
