@@ -102,14 +102,14 @@ Partial Public Class Form1
     ''' both succeed. Any exception, from parsing or from a value outside the track bar's range,
     ''' switches it to ".".
     ''' </summary>
-    Private Sub checkNWNFormat()
+    Private Sub checkDecimalSeparator()
 
-        NWNFormat = ","
+        decimalSeparator = ","
 
         Try
             TestTbar.Value = CInt(CDbl(decimalCommaSample))
         Catch ex As Exception
-            NWNFormat = "."
+            decimalSeparator = "."
         End Try
     End Sub
 

@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim NWNFormat As String
+    Dim decimalSeparator As String
     Dim colorWindowTitle(0) As String
     Dim combotemp As String
 
@@ -159,21 +159,21 @@ Partial Public Class Form1
                     blockLines(42) = "1"
                 End If
                 If blockLines(42) <> "" Then
-                    ' Both "." and "," are changed to the separator held in NWNFormat, so "0.5"
-                    ' becomes "0,5" when NWNFormat is ",". Any other NWNFormat leaves the text
+                    ' Both "." and "," are changed to decimalSeparator, so "0.5" becomes "0,5"
+                    ' when decimalSeparator is ",". Any other decimalSeparator leaves the text
                     ' unchanged.
                     For i = 1 To Len(blockLines(42))
-                        If NWNFormat = "," Then
+                        If decimalSeparator = "," Then
 
                             If Mid(blockLines(42), i, 1) = "." Then
-                                blockLines(42) = Mid(blockLines(42), 1, i - 1) & NWNFormat & Mid(blockLines(42), i + 1)
+                                blockLines(42) = Mid(blockLines(42), 1, i - 1) & decimalSeparator & Mid(blockLines(42), i + 1)
                             End If
                         End If
 
-                        If NWNFormat = "." Then
+                        If decimalSeparator = "." Then
 
                             If Mid(blockLines(42), i, 1) = "," Then
-                                blockLines(42) = Mid(blockLines(42), 1, i - 1) & NWNFormat & Mid(blockLines(42), i + 1)
+                                blockLines(42) = Mid(blockLines(42), 1, i - 1) & decimalSeparator & Mid(blockLines(42), i + 1)
                             End If
                         End If
 
@@ -184,17 +184,17 @@ Partial Public Class Form1
                 End If
                 If blockLines(44) <> "" Then
                     For i = 1 To Len(blockLines(44))
-                        If NWNFormat = "," Then
+                        If decimalSeparator = "," Then
 
                             If Mid(blockLines(44), i, 1) = "." Then
-                                blockLines(44) = Mid(blockLines(44), 1, i - 1) & NWNFormat & Mid(blockLines(44), i + 1)
+                                blockLines(44) = Mid(blockLines(44), 1, i - 1) & decimalSeparator & Mid(blockLines(44), i + 1)
                             End If
                         End If
 
-                        If NWNFormat = "." Then
+                        If decimalSeparator = "." Then
 
                             If Mid(blockLines(44), i, 1) = "," Then
-                                blockLines(44) = Mid(blockLines(44), 1, i - 1) & NWNFormat & Mid(blockLines(44), i + 1)
+                                blockLines(44) = Mid(blockLines(44), 1, i - 1) & decimalSeparator & Mid(blockLines(44), i + 1)
                             End If
                         End If
 

@@ -91,12 +91,12 @@ Partial Public Class Form1
                                 Zcvar(i).numUD.Enabled = True
                                 Zcvar(i).checkbox1.Checked = True
                                 Dim j As Integer
-                                ' Every "." becomes the machine's decimal separator (NWNFormat).
+                                ' Every "." becomes the machine's decimal separator.
                                 ' The text keeps the same length, so the loop bounds computed at
                                 ' the start stay correct.
                                 For j = 1 To Len(Zcvar(i).textbox.Text)
                                     If Mid(Zcvar(i).textbox.Text, j, 1) = "." Then
-                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & NWNFormat & Mid(Zcvar(i).textbox.Text, j + 1))
+                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & decimalSeparator & Mid(Zcvar(i).textbox.Text, j + 1))
                                     End If
                                 Next
                                 ' CInt reads the text with the current culture, which is why dots
@@ -436,7 +436,7 @@ Partial Public Class Form1
                                 Dim j As Integer
                                 For j = 1 To Len(Zcvar(i).textbox.Text)
                                     If Mid(Zcvar(i).textbox.Text, j, 1) = "." Then
-                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & NWNFormat & Mid(Zcvar(i).textbox.Text, j + 1))
+                                        Zcvar(i).textbox.Text = (Mid(Zcvar(i).textbox.Text, 1, j - 1) & decimalSeparator & Mid(Zcvar(i).textbox.Text, j + 1))
                                     End If
 
                                 Next

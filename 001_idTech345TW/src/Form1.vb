@@ -42,7 +42,7 @@ Partial Public Class Form1
     ''' rewrites them, and only then do loadSettings and the game file load run.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        checkNWNFormat()
+        checkDecimalSeparator()
         UE3like = False
         UE3like_CfgPath = ""
         internalVersion = "1.0.2.4"
