@@ -17,8 +17,7 @@ Partial Public Class Form1
         End If
 
         ' This is an assignment, not an append, so running the method again replaces the earlier
-        ' output instead of stacking a second copy. Str(1) gives " 1" with a leading space,
-        ' because Str reserves a sign position for positive numbers.
+        ' output instead of stacking a second copy. Str(1) is the game file's header text.
         ConfigFile.Text = kommentString & Str(1) & ApplicationName & " " & Version & vbCrLf
 
         ' 3.4.5 változó-konvertálás
