@@ -219,8 +219,7 @@ Partial Public Class Form1
         ' Settings are saved before the question, so they are kept even when the user answers No.
         saveSettings()
         msgAnswer = MessageBox.Show(Str(8), Str(9), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        ' A MessageBox answer converted to a string gives "6" for Yes.
-        If msgAnswer = "6" Then
+        If msgAnswer = DialogResult.Yes Then
             Me.Close()
             Form2.Close()
             Form3.Close()
@@ -329,7 +328,7 @@ hiba:
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         msgAnswer = MessageBox.Show(Str(14), Str(15), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-        If msgAnswer = "6" Then
+        If msgAnswer = DialogResult.Yes Then
             clearAll()
         End If
     End Sub

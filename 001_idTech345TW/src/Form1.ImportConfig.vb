@@ -477,9 +477,8 @@ Skip1:
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
         msgAnswer = MessageBox.Show(Str(26), Str(27), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-        ' Assigning the DialogResult to a String gives its number: "6" is Yes and "7" is No.
-        ' Cancel gives "2", which matches neither branch, so nothing is opened.
-        If msgAnswer = "6" Then
+        ' Cancel matches neither branch, so nothing is opened.
+        If msgAnswer = DialogResult.Yes Then
             ' The filter has the form "label (*ext)|*ext". kiterjesztes has to carry its own
             ' leading dot, because only "*" is added in front of it.
             OpenFileDialog1.Filter = Str(20) & " (*" & kiterjesztes & ")|*" & kiterjesztes
@@ -494,7 +493,7 @@ Skip1:
         End If
         ' No skips clearAll, so a setting missing from the file keeps whatever its control showed
         ' before.
-        If msgAnswer = "7" Then
+        If msgAnswer = DialogResult.No Then
             OpenFileDialog1.Filter = Str(20) & " (*" & kiterjesztes & ")|*" & kiterjesztes
             OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then

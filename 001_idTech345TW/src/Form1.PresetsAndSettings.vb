@@ -198,9 +198,8 @@ Wrongvalue:
         OpenFileDialog1.Title = Str(19)
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             msgAnswer = MessageBox.Show(Str(21) + OpenFileDialog1.FileName + "?", Str(22), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            ' MessageBox.Show returns DialogResult.Yes (6), which is compared here as a string. No
-            ' is the default button, so pressing Enter does not delete.
-            If msgAnswer = "6" Then
+            ' No is the default button, so pressing Enter does not delete.
+            If msgAnswer = DialogResult.Yes Then
                 Kill(OpenFileDialog1.FileName)
             End If
         End If

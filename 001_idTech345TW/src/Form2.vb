@@ -37,17 +37,15 @@ Public Class Form2
                 ' folder.
                 If System.IO.File.Exists(Form1.ConfigSavePath1part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath1part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
                     msgAnswer = MessageBox.Show(Form1.ConfigSavePath1part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath1part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes + Form1.Str(35), Form1.Str(34), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
-                    ' MessageBox.Show returns a DialogResult, and storing it in a String gives its
-                    ' numeric value: "6" is Yes, "7" is No and Cancel gives "2". Cancel matches
-                    ' neither test, so nothing is written to this folder.
-                    If msgAnswer = "6" Then 'yes
+                    ' Cancel matches neither test, so nothing is written to this folder.
+                    If msgAnswer = DialogResult.Yes Then
                         makeBackup(Form1.ConfigSavePath1part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath1part2, Form1.DefaultFilename, Form1.kiterjesztes)
                         Form1.writeConfig(Form1.ConfigSavePath1part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath1part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes)
                         sikerult = True
                     End If
                     ' The No answer means "keep the existing file and save under a name the user
                     ' types".
-                    If msgAnswer = "7" Then 'save with other filename
+                    If msgAnswer = DialogResult.No Then 'save with other filename
                         temp2 = InputBox(Form1.Str(36))
                         If temp2 <> "" Then
                             ' Add the extension unless the typed name already ends with it. With
@@ -99,11 +97,11 @@ Public Class Form2
                     Form1.InGameLoginName = typedLogin
                     If System.IO.File.Exists(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
                         msgAnswer = MessageBox.Show(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes + Form1.Str(35), Form1.Str(34), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
-                        If msgAnswer = "6" Then 'yes
+                        If msgAnswer = DialogResult.Yes Then
                             makeBackup(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2, Form1.DefaultFilename, Form1.kiterjesztes)
                             Form1.writeConfig(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes)
                         End If
-                        If msgAnswer = "7" Then 'save with other filename
+                        If msgAnswer = DialogResult.No Then 'save with other filename
                             temp2 = InputBox(Form1.Str(36))
                             If temp2 <> "" Then
                                 If Len(temp2) >= Len(Form1.kiterjesztes) Then
@@ -133,11 +131,11 @@ Public Class Form2
         If Form1.LoginRequired = False Then
             If System.IO.File.Exists(Form1.ConfigSavePath1part1 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
                 msgAnswer = MessageBox.Show(Form1.ConfigSavePath1part1 + "\" + Form1.DefaultFilename + Form1.kiterjesztes + Form1.Str(35), Form1.Str(34), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
-                If msgAnswer = "6" Then 'yes
+                If msgAnswer = DialogResult.Yes Then
                     makeBackup(Form1.ConfigSavePath1part1, Form1.DefaultFilename, Form1.kiterjesztes)
                     Form1.writeConfig(Form1.ConfigSavePath1part1 + "\" + Form1.DefaultFilename + Form1.kiterjesztes)
                 End If
-                If msgAnswer = "7" Then 'save with other filename
+                If msgAnswer = DialogResult.No Then 'save with other filename
                     temp2 = InputBox(Form1.Str(36))
                     If temp2 <> "" Then
                         If Len(temp2) >= Len(Form1.kiterjesztes) Then
@@ -166,11 +164,11 @@ Public Class Form2
             If Form1.LoginRequired2 = False Then
                 If System.IO.File.Exists(Form1.ConfigSavePath2part1 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
                     msgAnswer = MessageBox.Show(Form1.ConfigSavePath2part1 + "\" + Form1.DefaultFilename + Form1.kiterjesztes + Form1.Str(35), Form1.Str(34), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
-                    If msgAnswer = "6" Then 'yes
+                    If msgAnswer = DialogResult.Yes Then
                         makeBackup(Form1.ConfigSavePath2part1, Form1.DefaultFilename, Form1.kiterjesztes)
                         Form1.writeConfig(Form1.ConfigSavePath2part1 + "\" + Form1.DefaultFilename + Form1.kiterjesztes)
                     End If
-                    If msgAnswer = "7" Then 'save with other filename
+                    If msgAnswer = DialogResult.No Then 'save with other filename
                         temp2 = InputBox(Form1.Str(36))
                         If temp2 <> "" Then
                             If Len(temp2) >= Len(Form1.kiterjesztes) Then
