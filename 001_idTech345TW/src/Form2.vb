@@ -1,6 +1,6 @@
 Public Class Form2
     Public sikerult As Boolean = False
-    Private typedLogin As String
+    Private loginName As String
     Private temp2 As String
     Private msgAnswer As String
     Private filenametemp As String
@@ -29,10 +29,10 @@ Public Class Form2
         temp2 = ""
 
         If Form1.LoginRequired Then 'save to user 1 path
-            typedLogin = InputBox(Form1.Str(31))
+            loginName = InputBox(Form1.Str(31))
             ' InputBox returns "" for an empty entry or Cancel, and then this folder is skipped.
-            If typedLogin <> "" Then
-                Form1.InGameLoginName = typedLogin
+            If loginName <> "" Then
+                Form1.InGameLoginName = loginName
                 ' The layout is part1\login\part2\file, so each player login gets its own config
                 ' folder.
                 If System.IO.File.Exists(Form1.ConfigSavePath1part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath1part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
@@ -88,13 +88,13 @@ Public Class Form2
                 ' Reuses the login typed for the first folder, so the user is asked only once when
                 ' both folders need a login.
                 If Form1.InGameLoginName <> "" Then
-                    typedLogin = Form1.InGameLoginName
+                    loginName = Form1.InGameLoginName
                 End If
                 If Form1.InGameLoginName = "" Then
-                    typedLogin = InputBox(Form1.Str(31))
+                    loginName = InputBox(Form1.Str(31))
                 End If
-                If typedLogin <> "" Then
-                    Form1.InGameLoginName = typedLogin
+                If loginName <> "" Then
+                    Form1.InGameLoginName = loginName
                     If System.IO.File.Exists(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes) Then
                         msgAnswer = MessageBox.Show(Form1.ConfigSavePath2part1 + "\" + Form1.InGameLoginName + "\" + Form1.ConfigSavePath2part2 + "\" + Form1.DefaultFilename + Form1.kiterjesztes + Form1.Str(35), Form1.Str(34), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
                         If msgAnswer = DialogResult.Yes Then
